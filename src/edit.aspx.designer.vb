@@ -97,7 +97,7 @@ Partial Public Class hosts_hosts_edit
     '''Auto-generated field.
     '''To modify move field declaration from designer file to code-behind file.
     '''</remarks>
-    Protected WithEvents Title As Global.System.Web.UI.WebControls.TextBox
+    Protected Shadows Title As Global.System.Web.UI.WebControls.TextBox
 
     '''<summary>
     '''Label10 control.
