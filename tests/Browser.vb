@@ -1,5 +1,3 @@
-Imports System.Net
-
 ' Uses the served site as a browser does: keeps the session cookie, reads the page's form and posts its fields back.
 Public Class Browser
 

@@ -1,5 +1,3 @@
-Imports Mono.Data.Sqlite
-
 ' One test a job of the edit-host page, served by fastcgi-mono-server4 behind nginx with a fresh database (see test.sh).
 Public Class EditPageTests
 
@@ -17,14 +15,25 @@ Public Class EditPageTests
         End Using
     End Function
 
-    ' Adds a Windows host, with the schema's defaults but for the given column/value pairs, and returns the path of its edit page.
-    Private Shared Function AddHost(ParamArray ColumnsAndValues() As Object) As String
-        Dim Columns As New Dictionary(Of String, Object) From {{"HostName", "web01"}, {"HostType", "Windows"}, {"OperatingSystem", "Windows Server 2022"}, {"SiteID", 0}}
-        For i = 0 To ColumnsAndValues.Length - 1 Step 2
-            Columns(ColumnsAndValues(i)) = ColumnsAndValues(i + 1)
+    ' The form field of each Hosts column whose name differs.
+    Private Shared ReadOnly FieldOf As New Dictionary(Of String, String) From {{"HostType", "HostTypes"}, {"OperatingSystem", "OperatingSystems"}, {"SiteID", "Sites"}}
+
+    Private Shared Function Field(Column As String) As String
+        Return If(FieldOf.ContainsKey(Column), FieldOf(Column), Column)
+    End Function
+
+    ' Adds a Windows host, with the schema's defaults but for the given columns, and returns the path of its edit page.
+    Private Shared Function AddHost(Optional Values As Dictionary(Of String, String) = Nothing) As String
+        Dim Columns As New Dictionary(Of String, String) From {{"HostName", "web01"}, {"HostType", "Windows"}, {"OperatingSystem", "Windows Server 2022"}, {"SiteID", "0"}}
+        For Each Value In If(Values, New Dictionary(Of String, String))
+            Columns(Value.Key) = Value.Value
         Next
         Dim HostID = Query("INSERT INTO Hosts (" & String.Join(", ", Columns.Keys) & ") VALUES (" & String.Join(", ", Columns.Select(Function(c) "?")) & "); SELECT last_insert_rowid()", Columns.Values.ToArray()).Rows(0)(0)
         Return "/edit.aspx?HostID=" & HostID & "&SiteID=" & Columns("SiteID")
+    End Function
+
+    Private Shared Function AddSite(Name As String) As String
+        Return Query("INSERT INTO SiteLocations (SiteLocation) VALUES (?); SELECT last_insert_rowid()", Name).Rows(0)(0).ToString()
     End Function
 
     Private Shared Function Row(Path As String) As DataRow
@@ -39,27 +48,23 @@ Public Class EditPageTests
 
     <Fact>
     Public Sub OpensAStoredHostAfterSigningIn()
-        Dim SiteID = Query("INSERT INTO SiteLocations (SiteLocation) VALUES (?); SELECT last_insert_rowid()", "Berlin").Rows(0)(0).ToString()
-        Dim Path = AddHost("SiteID", SiteID, "HostType", "Linux", "OperatingSystem", "Ubuntu", "Title", "Web server", "Tag", "web",
-                           "DatabaseServerType", "MySQL", "SQLInstanceName", "main", "DatabasePortNumber", "3306", "RemoteConnectionType", "Telnet",
-                           "RemoteConnectionPortNumber", "2323", "RemoteConnectionParameters", "-l root", "HeartbeatHour", 7, "HeartbeatMinute", 5,
-                           "InternalIP", "10.0.0.5", "ExternalIP", "203.0.113.5", "MACAddress", "00:11:22:33:44:55", "VirtualMachine", "True",
-                           "VirtualMachineType", "KVM", "Notes", "In rack 4", "SessionRecording", "True")
+        Dim SiteID = AddSite("Berlin")
+        Dim Stored As New Dictionary(Of String, String) From {
+            {"HostName", "web01"}, {"Title", "Web server"}, {"Tag", "web"}, {"SiteID", SiteID}, {"HostType", "Linux"}, {"OperatingSystem", "Ubuntu"},
+            {"DatabaseServerType", "MySQL"}, {"SQLInstanceName", "main"}, {"DatabasePortNumber", "3306"}, {"RemoteConnectionType", "Telnet"},
+            {"RemoteConnectionPortNumber", "2323"}, {"RemoteConnectionParameters", "-l root"}, {"HeartbeatHour", "07"}, {"HeartbeatMinute", "05"},
+            {"InternalIP", "10.0.0.5"}, {"ExternalIP", "203.0.113.5"}, {"MACAddress", "00:11:22:33:44:55"}, {"VirtualMachine", "True"},
+            {"VirtualMachineType", "KVM"}, {"Notes", "In rack 4"}, {"SessionRecording", "True"}}
+        Dim Path = AddHost(Stored)
         Dim Browser As New Browser
         Browser.Open(Path)
         Assert.Equal("/signin.ashx?ReturnUrl=%2fedit.aspx", Browser.Location)
 
         Browser.SignIn()
         Browser.Open(Path)
-        Dim Expected As New Dictionary(Of String, String) From {
-            {"HostName", "web01"}, {"Title", "Web server"}, {"Tag", "web"}, {"Sites", SiteID}, {"HostTypes", "Linux"}, {"OperatingSystems", "Ubuntu"},
-            {"DatabaseServerType", "MySQL"}, {"SQLInstanceName", "main"}, {"DatabasePortNumber", "3306"}, {"RemoteConnectionType", "Telnet"},
-            {"RemoteConnectionPortNumber", "2323"}, {"RemoteConnectionParameters", "-l root"}, {"HeartbeatHour", "07"}, {"HeartbeatMinute", "05"},
-            {"InternalIP", "10.0.0.5"}, {"ExternalIP", "203.0.113.5"}, {"MACAddress", "00:11:22:33:44:55"}, {"VirtualMachine", "True"},
-            {"VirtualMachineType", "KVM"}, {"Notes", "In rack 4"}, {"SessionRecording", "True"}}
         Dim Form = Browser.Form()
-        For Each Field In Expected
-            Assert.Equal(Field.Value, Form(Field.Key))
+        For Each Column In Stored
+            Assert.Equal(Column.Value, Form(Field(Column.Key)))
         Next
         Assert.Equal("0", Browser.Options("Sites")(0))
         Assert.Contains(SiteID, Browser.Options("Sites"))
@@ -118,7 +123,7 @@ Public Class EditPageTests
 
     <Fact>
     Public Sub SaveWritesEveryFieldThenReturnsToTheHostList()
-        Dim SiteID = Query("INSERT INTO SiteLocations (SiteLocation) VALUES (?); SELECT last_insert_rowid()", "Paris").Rows(0)(0).ToString()
+        Dim SiteID = AddSite("Paris")
         Dim Path = AddHost()
         Dim Browser = SignedIn("HostPermissions=True")
         Browser.Open(Path)
@@ -129,14 +134,13 @@ Public Class EditPageTests
             {"RemoteConnectionPortNumber", "2222"}, {"RemoteConnectionParameters", "-A"}, {"HeartbeatHour", "23"}, {"HeartbeatMinute", "59"},
             {"InternalIP", "10.0.0.9"}, {"ExternalIP", "203.0.113.9"}, {"MACAddress", "AA:BB:CC:DD:EE:FF"}, {"VirtualMachine", "True"},
             {"VirtualMachineType", "Xen"}, {"Notes", "Moved"}, {"SessionRecording", "True"}}
-        Dim Renamed As New Dictionary(Of String, String) From {{"HostType", "HostTypes"}, {"OperatingSystem", "OperatingSystems"}, {"SiteID", "Sites"}}
         Browser.PostBack("VirtualMachine$0", "VirtualMachine=True")
         Browser.PostBack("RemoteConnectionType", "RemoteConnectionType=SSH")
-        Browser.PostBack("SaveButton", Edited.Select(Function(f) If(Renamed.ContainsKey(f.Key), Renamed(f.Key), f.Key) & "=" & f.Value).ToArray())
+        Browser.PostBack("SaveButton", Edited.Select(Function(c) Field(c.Key) & "=" & c.Value).ToArray())
         Assert.Equal("/hosts/viewhosts.aspx", Browser.Location)
         Dim Saved = Row(Path)
-        For Each Field In Edited
-            Assert.Equal(Field.Value, Saved(Field.Key).ToString())
+        For Each Column In Edited
+            Assert.Equal(Column.Value, Saved(Column.Key).ToString())
         Next
 
         Browser.Open(Path.Replace("SiteID=0", "SiteID=" & SiteID) & "&NavFrom=HostScreen")

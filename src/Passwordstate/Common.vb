@@ -1,7 +1,3 @@
-Imports System.Configuration
-Imports System.Web
-Imports Mono.Data.Sqlite
-
 Namespace Passwordstate
 
     Public Class Common

@@ -1,7 +1,5 @@
 ' Stand-in for the larger program's sign-in, mapped to /signin.ashx in src/web.config.
 ' It checks no password and grants nothing of its own: it puts the values it is given into the session and returns to ReturnUrl.
-Imports System.Web
-Imports System.Web.SessionState
 
 Public Class SignIn
     Implements IHttpHandler, IRequiresSessionState

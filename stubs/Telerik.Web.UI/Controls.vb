@@ -1,6 +1,5 @@
 ' Stand-in for the Telerik.Web.UI controls that edit.aspx uses; no package registry here serves them.
 ' The containers only hold their children; RadComboBox renders a select list and keeps its items in view state.
-Imports System.Collections.ObjectModel
 
 Namespace Telerik.Web.UI
 
