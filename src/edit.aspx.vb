@@ -152,10 +152,8 @@ Partial Class hosts_hosts_edit
 
     Sub QueryHostTypes()
 
-        Dim Liability As string = "" ' To avoid a Code Analysis warning
         Dim Count As Integer = 0
-        Dim DT As New DataTable
-        Dim Password As String = ""
+        Dim DT As DataTable
 
         Dim StringArray(0) as string ' To avoid a Code Analysis warning
         StringArray(0) =  "" 
@@ -181,10 +179,8 @@ Partial Class hosts_hosts_edit
 
     Sub QueryOperatingSystems()
 
-        Dim Liability As string = "" ' To avoid a Code Analysis warning
         Dim Count As Integer = 0
-        Dim DT As New DataTable
-        Dim Password As String = ""
+        Dim DT As DataTable
 
         DT = Passwordstate.OperatingSystem.QueryOperatingSystems("", "")
 
