@@ -161,7 +161,7 @@ Partial Class hosts_hosts_edit
         DT = Passwordstate.HostType.QueryHostTypes(StringArray)
 
         If DT.Rows.Count = 0
-            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each DR As DataRow In DT.Rows
@@ -185,7 +185,7 @@ Partial Class hosts_hosts_edit
         DT = Passwordstate.OperatingSystem.QueryOperatingSystems("", "")
 
         If DT.Rows.Count = 0
-            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString()
+            System.Web.HttpContext.Current.Session("FunctionCall") = "Page = " & Page.Request.Url.AbsolutePath & ", Method = " & System.Reflection.MethodBase.GetCurrentMethod().Name
             Response.Redirect("/error/recordnotfound.aspx", False)
         Else
             For Each DR As DataRow In DT.Rows
@@ -207,10 +207,10 @@ Partial Class hosts_hosts_edit
 
         If DatabaseServerType.SelectedValue = "Oracle" And (SQLInstanceName.Text = "" Or DatabasePortNumber.Text = "")
             Dim myScript = "alert('You must specify a Service Name and Port Number for Oracle database servers.');"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", myScript.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", myScript, True)
         ElseIf DatabaseServerType.SelectedValue = "PostgreSQL" And SQLInstanceName.Text = "" 
             Dim myScript = "alert('You must specify a PostgreSQL database name in Database Instance field.');"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", myScript.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "OpenWindow", myScript, True)
         Else
             
             Host.UpdateHost(Request.QueryString("HostID"), HostName.Text, HostTypes.SelectedValue, OperatingSystems.SelectedValue, DatabaseServerType.SelectedValue, SQLInstanceName.Text, DatabasePortNumber.Text, RemoteConnectionType.SelectedValue, RemoteConnectionPortNumber.Text, RemoteConnectionParameters.Text, Tag.Text, HeartbeatHour.SelectedValue, HeartbeatMinute.SelectedValue, Sites.SelectedValue, InternalIP.Text, ExternalIP.Text, MACAddress.Text, VirtualMachine.SelectedValue, VirtualMachineType.SelectedValue, Notes.Text, Title.Text, SessionRecording.SelectedValue)
